@@ -6,6 +6,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
     Public Class ip_ipbookingsearch_aspx
         Inherits Global.IP_IPBookingSearch
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
@@ -342,7 +343,7 @@ Namespace ASP
             ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control12))
             ctrl.ID = "UpdatePanel1"
             ctrl.UpdateMode = UpdatePanelUpdateMode.Conditional
-            CType(ctrl, IAttributeAccessor).SetAttribute("style", "height:100%;")
+            If TypeOf ctrl Is IAttributeAccessor Then CType(ctrl, IAttributeAccessor).SetAttribute("style", "height:100%;")
             Return ctrl
         End Function
 
