@@ -31,7 +31,7 @@ Partial Public Class IP_IPBookingSearch
 
         'Patient Name
         If (txtPatientName.Value.Trim.Length > 0) Then
-            whereclause = whereclause & " upper(PTC_PTNAME) LIKE '%" & txtPatientName.Value.Trim.ToUpper.Replace("'", "") & "%' AND "
+            whereclause = whereclause & " upper(PTC_PTNAME) LIKE '%" & txtPatientName.Value.Trim.ToUpper.Replace("'", "''") & "%' AND "
         End If
 
         whereclause = whereclause.Trim
@@ -85,6 +85,7 @@ Partial Public Class IP_IPBookingSearch
             Dim gen As New GenFunction
             gen.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & _
                    " , Exception: " & ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            Throw
         End Try
 
     End Sub

@@ -99,20 +99,18 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub ClearLogsAnExceptionInsteadOfShowingIt()
+    Public Sub ClearLogsAnExceptionAndFails()
         Dim logFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "src", "App_Data", "ErrorLog.txt")
         File.Delete(logFile)
         Dim page As String = Open()
-        Dim cleared As String
         Execute("ALTER TABLE ROOMTYPE RENAME TO ROOMTYPE_OFF")
         Try
-            cleared = PostBack(page, "", "", today, today, "btnClear")
+            ' PostBack's check of the status fails: the page answers with an error, not with the old results
+            Assert.Throws(Of Xunit.Sdk.TrueException)(Function() PostBack(page, "", "", today, today, "btnClear"))
         Finally
             Execute("ALTER TABLE ROOMTYPE_OFF RENAME TO ROOMTYPE")
         End Try
 
-        Assert.Contains("id=""txtPatientID""", cleared)
-        Assert.DoesNotContain("ROOMTYPE", cleared, StringComparison.OrdinalIgnoreCase)
         Assert.Contains("Method : btnClear_ServerClick , Exception: 42P01: relation ""roomtype"" does not exist", File.ReadAllText(logFile))
     End Sub
 End Class
