@@ -11,7 +11,6 @@ Partial Public Class IP_IPBookingSearch
     Private Sub roomBookingSearch()
         Dim whereclause As String = ""
         Dim gen As New GenFunction()
-        Dim dtIPAdmission As New DataTable
 
         Dim dtfrom As DateTime
         gen.ConvertToDate(txtfrom.Value, dtfrom, "dd/MM/yyyy")
